@@ -30,6 +30,13 @@ Public Class Form1Tests
         Return form.Controls.Find("TextBox1", True)(0).Text
     End Function
 
+    ' The stand-in as AMD Patch should leave it: the pattern's first byte is 0xEB.
+    Private Function PatchedStub() As Byte()
+        Dim patched = CType(stub.Clone(), Byte())
+        patched(PatternOffset) = &HEB
+        Return patched
+    End Function
+
     Private Sub Click(button As String)
         CType(form.Controls.Find(button, True)(0), Button).PerformClick()
     End Sub
@@ -47,9 +54,7 @@ Public Class Form1Tests
     Public Sub AmdPatchWritesPatchedByteOnly()
         File.WriteAllBytes(GameFile, stub)
         Click("btnAMDpatch")
-        Dim expected = CType(stub.Clone(), Byte())
-        expected(PatternOffset) = &HEB
-        Assert.Equal(expected, File.ReadAllBytes(GameFile))
+        Assert.Equal(PatchedStub(), File.ReadAllBytes(GameFile))
         Assert.Equal("Patched", Status())
     End Sub
 
@@ -64,8 +69,7 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub AmdPatchLeavesPatchedFileAlone()
-        Dim patched = CType(stub.Clone(), Byte())
-        patched(PatternOffset) = &HEB
+        Dim patched = PatchedStub()
         File.WriteAllBytes(GameFile, patched)
         Click("btnAMDpatch")
         Assert.Equal(patched, File.ReadAllBytes(GameFile))
