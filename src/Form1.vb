@@ -11,7 +11,7 @@ Public Class Form1
     Dim newsourcebyte() As Byte = newsource.ToArray
     Dim foundoffset As String = ""
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnOriginal.Click
+    Private Sub btnOriginal_Click(sender As Object, e As EventArgs) Handles btnOriginal.Click
 
         If CheckFileExists("Cyberpunk2077.exe") Then
             ' Restoring searches for the patched pattern and writes back the original one, and
@@ -34,7 +34,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnAMDpatch.Click
+    Private Sub btnAMDpatch_Click(sender As Object, e As EventArgs) Handles btnAMDpatch.Click
 
         If CheckFileExists("Cyberpunk2077.exe") Then
             foundoffset = findOffset("Cyberpunk2077.exe", oldsource)
@@ -191,7 +191,7 @@ Public Class Form1
         Process.Start("https://vallalia.example/buy-a-coffee-for-vallalia/")
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles btnInfo.Click
+    Private Sub btnInfo_Click(sender As Object, e As EventArgs) Handles btnInfo.Click
         MsgBox("This will re-enable SMT once again and fully utilize 8 core and above SMT for AMD Ryzen CPUs after official v1.05 hotfix/patch.", vbOKCancel,
                            "Information about CPHexEdit.exe")
     End Sub
