@@ -25,8 +25,7 @@ Public Class Form1
             Else
                 ' The hex string is turned back into a number: offset 4660 comes back as "1234",
                 ' and Val("&H1234") gives 4660.
-                Dim tmp As String = "&H" & foundoffset
-                Call Patch("Cyberpunk2077.exe", CLng(Val(tmp)), oldsourcebyte)
+                Call Patch("Cyberpunk2077.exe", CLng(Val("&H" & foundoffset)), oldsourcebyte)
                 TextBox1.Text = "Original"
             End If
         Else
@@ -41,8 +40,7 @@ Public Class Form1
 
             If foundoffset = Hex(0) Then
             Else
-                Dim tmp As String = "&H" & foundoffset
-                Call Patch("Cyberpunk2077.exe", CLng(Val(tmp)), newsourcebyte)
+                Call Patch("Cyberpunk2077.exe", CLng(Val("&H" & foundoffset)), newsourcebyte)
                 TextBox1.Text = "Patched"
             End If
         Else
