@@ -91,10 +91,9 @@ Public Class Form1
     ''' Returns the offset of the first full match as hex digits without a prefix, or "0" when the
     ''' pattern is absent.
     ''' </summary>
-    Function findOffset(ByVal filename As String, sourcesrc As List(Of Byte)) As String
+    Function findOffset(ByVal filename As String, pattern As List(Of Byte)) As String
         Dim addressFirst As Integer = 0
         Dim addressFinal As Integer = 0
-        Dim patternOld As List(Of Byte) = sourcesrc
 
         Dim findMatchIndex As Integer = 0
         Dim totalStreamLength As Integer = 0
@@ -107,12 +106,12 @@ Public Class Form1
 
             While findMatchIndex < totalStreamLength
                 Dim b As Byte = reader.ReadByte
-                If b = patternOld(matchIndex - 1) Then
+                If b = pattern(matchIndex - 1) Then
                     If matchIndex = 1 Then
                         addressFirst = findMatchIndex
                     End If
 
-                    If matchIndex = patternOld.Count Then
+                    If matchIndex = pattern.Count Then
                         addressFinal = findMatchIndex
                         Exit While
                     End If
@@ -122,7 +121,7 @@ Public Class Form1
                     ' of a new match.
                     If matchIndex > 1 Then
                         matchIndex = 1
-                        If b = patternOld(0) Then
+                        If b = pattern(0) Then
                             addressFirst = findMatchIndex
                             matchIndex = 2
                         End If
@@ -143,10 +142,9 @@ Public Class Form1
     End Function
 
 
-    Function findOffset2(ByVal filename As String, sourcesrc As List(Of Byte)) As String
+    Function findOffset2(ByVal filename As String, pattern As List(Of Byte)) As String
         Dim addressFirst As Integer = 0
         Dim addressFinal As Integer = 0
-        Dim patternOld As List(Of Byte) = sourcesrc
 
         Using reader As New BinaryReader(File.Open(filename, FileMode.Open))
             Dim findMatchIndex As Integer = 0
@@ -155,13 +153,13 @@ Public Class Form1
 
             While findMatchIndex < totalStreamLength
                 Dim b As Byte = reader.ReadByte
-                If b = patternOld(matchIndex - 1) Then
+                If b = pattern(matchIndex - 1) Then
 
                     If matchIndex = 1 Then
                         addressFirst = findMatchIndex
                     End If
 
-                    If matchIndex = patternOld.Count Then
+                    If matchIndex = pattern.Count Then
                         addressFinal = findMatchIndex
                         Exit While
                     End If
